@@ -511,7 +511,7 @@ Partial Class frmScreenDock
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Form1"
         Me.TopMost = True
         CType(Me.hgDock.Panel, System.ComponentModel.ISupportInitialize).EndInit()

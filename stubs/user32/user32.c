@@ -1,0 +1,41 @@
+/* Stand-in for Windows' user32, written for ScreenDoc under Mono, which finds it as libuser32.so
+   beside ScreenDoc.exe. GetAsyncKeyState reads the keyboard of the X server in $DISPLAY; the
+   window calls are for other programs' windows, which Mono never reports, and do nothing. */
+#include <X11/Xlib.h>
+#include <X11/keysym.h>
+
+static Display *display;
+static char was_down[256];
+
+static int key_down(const char *keys, KeySym sym)
+{
+    KeyCode code = XKeysymToKeycode(display, sym);
+    return code && (keys[code / 8] & (1 << (code % 8)));
+}
+
+/* Knows Alt (18) and the letter and digit codes that Save can store. Returns what Windows'
+   sign-extended SHORT holds: the high bit while the key is down, the low bit when it went down
+   since the previous call for that key. */
+int GetAsyncKeyState(long long vkey)
+{
+    char keys[32];
+    int down = 0, pressed;
+    if (vkey < 0 || vkey > 255 || (!display && !(display = XOpenDisplay(NULL))))
+        return 0;
+    XQueryKeymap(display, keys);
+    if (vkey == 18)
+        down = key_down(keys, XK_Alt_L) || key_down(keys, XK_Alt_R);
+    else if (vkey >= '0' && vkey <= '9')
+        down = key_down(keys, XK_0 + (vkey - '0'));
+    else if (vkey >= 'A' && vkey <= 'Z')
+        down = key_down(keys, XK_a + (vkey - 'A'));
+    pressed = down && !was_down[vkey];
+    was_down[vkey] = down;
+    return down ? (pressed ? -32767 : -32768) : 0;
+}
+
+int ShowWindow(int hwnd, int cmd) { return 0; }
+
+int MoveWindow(void *hwnd, int x, int y, int width, int height, int repaint) { return 0; }
+
+int GetWindowPlacement(int hwnd, void *placement) { return 0; }
