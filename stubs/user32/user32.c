@@ -5,7 +5,7 @@
 #include <X11/keysym.h>
 
 static Display *display;
-static char was_down[256];
+static char was_down[256], pressed[256];
 
 static int key_down(const char *keys, KeySym sym)
 {
@@ -13,25 +13,37 @@ static int key_down(const char *keys, KeySym sym)
     return code && (keys[code / 8] & (1 << (code % 8)));
 }
 
-/* Knows Alt (18) and the letter and digit codes that Save can store. Returns what Windows'
-   sign-extended SHORT holds: the high bit while the key is down, the low bit when it went down
-   since the previous call for that key. */
+/* Knows Alt (18) and the letter and digit codes that Save can store. */
+static int is_down(const char *keys, int vkey)
+{
+    if (vkey == 18)
+        return key_down(keys, XK_Alt_L) || key_down(keys, XK_Alt_R);
+    if (vkey >= '0' && vkey <= '9')
+        return key_down(keys, XK_0 + (vkey - '0'));
+    if (vkey >= 'A' && vkey <= 'Z')
+        return key_down(keys, XK_a + (vkey - 'A'));
+    return 0;
+}
+
+/* Returns what Windows' sign-extended SHORT holds: the high bit while the key is down, the low
+   bit when it went down since the previous call for that key. Every call reads every key, so a
+   key that goes down while another is asked for is not missed. */
 int GetAsyncKeyState(long long vkey)
 {
     char keys[32];
-    int down = 0, pressed;
+    int vk, result;
     if (vkey < 0 || vkey > 255 || (!display && !(display = XOpenDisplay(NULL))))
         return 0;
     XQueryKeymap(display, keys);
-    if (vkey == 18)
-        down = key_down(keys, XK_Alt_L) || key_down(keys, XK_Alt_R);
-    else if (vkey >= '0' && vkey <= '9')
-        down = key_down(keys, XK_0 + (vkey - '0'));
-    else if (vkey >= 'A' && vkey <= 'Z')
-        down = key_down(keys, XK_a + (vkey - 'A'));
-    pressed = down && !was_down[vkey];
-    was_down[vkey] = down;
-    return down ? (pressed ? -32767 : -32768) : 0;
+    for (vk = 0; vk < 256; vk++) {
+        int down = is_down(keys, vk);
+        if (down && !was_down[vk])
+            pressed[vk] = 1;
+        was_down[vk] = down;
+    }
+    result = was_down[vkey] ? (pressed[vkey] ? -32767 : -32768) : pressed[vkey];
+    pressed[vkey] = 0;
+    return result;
 }
 
 int ShowWindow(int hwnd, int cmd) { return 0; }

@@ -12,18 +12,30 @@ Public Class StripTests
         End Try
     End Sub
 
+    Private ReadOnly m_Strips As New List(Of ScreenDoc.frmScreenDock)
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
             form.Dispose()
         Next
+        m_Strips.ForEach(AddressOf StopHotkeyTimer)
     End Sub
 
-    Private Shared Function ShowStrip() As ScreenDoc.frmScreenDock
+    Private Function ShowStrip() As ScreenDoc.frmScreenDock
         Dim strip As New ScreenDoc.frmScreenDock
+        m_Strips.Add(strip)
         strip.Show()
         Application.DoEvents()
         Return strip
     End Function
+
+    ''' <summary>
+    ''' A closed strip's hotkey timer runs on, since in the program the process ends with the strip.
+    ''' Here it is stopped, so that it takes no keys meant for the next strip.
+    ''' </summary>
+    Private Shared Sub StopHotkeyTimer(ByVal strip As ScreenDoc.frmScreenDock)
+        DirectCast(GetType(ScreenDoc.frmScreenDock).GetField("t", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip), Timer).Stop()
+    End Sub
 
     Private Shared Function DaysBack(ByVal days As Integer) As String
         Return Now.Date.AddDays(-days).ToFileTime.ToString
@@ -59,16 +71,18 @@ Public Class StripTests
     End Function
 
     ''' <summary>
-    ''' Holds Alt and then Q down on the X server, and lets the strip's timer run for two seconds
-    ''' or until the strip closes.
+    ''' Holds Alt and then Q down on the X server, once the strip's timer has seen them up, and lets
+    ''' the timer run for two seconds or until the strip closes.
     ''' </summary>
     Private Shared Sub PressAltQ(ByVal strip As Form)
-        Process.Start("xdotool", "keydown alt keydown q sleep 0.3 keyup q keyup alt").Dispose()
-        Dim until As Date = Now.AddSeconds(2)
-        Do Until strip.IsDisposed OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(1)
-        Loop
+        Using xdotool As Process = Process.Start("xdotool", "sleep 0.2 keydown alt keydown q sleep 0.3 keyup q keyup alt")
+            Dim until As Date = Now.AddSeconds(2)
+            Do Until strip.IsDisposed OrElse Now > until
+                Application.DoEvents()
+                Threading.Thread.Sleep(1)
+            Loop
+            xdotool.WaitForExit()
+        End Using
     End Sub
 
     <Fact>
@@ -207,10 +221,11 @@ Public Class StripTests
         Dim strip As ScreenDoc.frmScreenDock = ShowStrip()
         Assert.Contains("30 day demo period", ClickMessageAway(Sub() PressAltQ(strip)))
         Assert.True(strip.IsDisposed)
+        StopHotkeyTimer(strip)
 
         SaveSetting("ScreenDock", "settings", "KeyListen", "False")
         strip = ShowStrip()
-        PressAltQ(strip)
+        Assert.Null(ClickMessageAway(Sub() PressAltQ(strip)))
         Assert.False(strip.IsDisposed)
     End Sub
 
