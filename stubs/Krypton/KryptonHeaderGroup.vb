@@ -14,6 +14,7 @@ Public Class KryptonHeaderGroup
         Panel.Dock = DockStyle.Fill
         m_Header.BackColor = SystemColors.ActiveCaption
         m_Header.Size = New Size(25, 25)
+        m_Header.WrapContents = False
         ' The header docks first, so it is added after the panel that fills what is left.
         Controls.Add(Panel)
         Controls.Add(m_Header)
