@@ -37,6 +37,10 @@ Public Class StripTests
         DirectCast(GetType(ScreenDoc.frmScreenDock).GetField("t", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip), Timer).Stop()
     End Sub
 
+    Private Shared Function TrayIcon(ByVal strip As ScreenDoc.frmScreenDock) As NotifyIcon
+        Return GetType(ScreenDoc.frmScreenDock).GetField("_trayIcon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip)
+    End Function
+
     Private Shared Function DaysBack(ByVal days As Integer) As String
         Return Now.Date.AddDays(-days).ToFileTime.ToString
     End Function
@@ -206,9 +210,8 @@ Public Class StripTests
     Public Sub MinimizeHidesTheStripToTheTrayAndRestoreShowsIt()
         Dim strip As ScreenDoc.frmScreenDock = ShowStrip()
         strip.btnHGScreenDockClose.PerformClick()
-        Dim trayIcon As NotifyIcon = GetType(ScreenDoc.frmScreenDock).GetField("_trayIcon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip)
         Assert.False(strip.Visible)
-        Assert.True(trayIcon.Visible)
+        Assert.True(TrayIcon(strip).Visible)
 
         strip.RestoreToolStripMenuItem.PerformClick()
         Assert.True(strip.Visible)
@@ -247,10 +250,18 @@ Public Class StripTests
     End Sub
 
     <Fact>
-    Public Sub ExitClosesTheStrip()
+    Public Sub ExitClosesTheStripAndReleasesTheTrayIcon()
         Dim strip As ScreenDoc.frmScreenDock = ShowStrip()
         strip.btnScreenDocExit.PerformClick()
         Assert.True(strip.IsDisposed)
+
+        strip = ShowStrip()
+        strip.btnHGScreenDockClose.PerformClick()
+        Dim released As Boolean = False
+        AddHandler TrayIcon(strip).Disposed, Sub() released = True
+        strip.ExitToolStripMenuItem.PerformClick()
+        Assert.True(strip.IsDisposed)
+        Assert.True(released)
     End Sub
 
     <Fact>
