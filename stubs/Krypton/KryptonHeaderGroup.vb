@@ -5,7 +5,7 @@ Public Class KryptonHeaderGroup
     Implements ISupportInitialize
 
     Private ReadOnly m_Header As New FlowLayoutPanel
-    Private ReadOnly m_ToolTip As New ToolTip
+    Private ReadOnly m_ToolTip As New ToolTip With {.ShowAlways = True}
     Private m_HeaderPositionPrimary As VisualOrientation
 
     Public Sub New()
