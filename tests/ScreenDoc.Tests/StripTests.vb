@@ -143,6 +143,18 @@ Public Class StripTests
         Assert.Equal(New Size(426, 324), strip.Size)
         Assert.Equal({"Docking", "General"}, strip.tabSettings.TabPages.Cast(Of TabPage).Select(Function(page) page.Text))
         Assert.True(strip.hgSettings.Visible AndAlso strip.hgSettings.Width > 300)
+
+        ' What the user must reach lies wholly inside every parent, up to the strip, with the key fields' tab shown.
+        strip.tabSettings.SelectedTab = strip.tpGeneral
+        Application.DoEvents()
+        For Each control As Control In {strip.btnSave, strip.txtRegKey, strip.txtRegKey2}
+            Dim onScreen As Rectangle = control.Parent.RectangleToScreen(control.Bounds)
+            Dim parent As Control = control.Parent
+            Do While parent IsNot Nothing
+                Assert.True(parent.RectangleToScreen(parent.ClientRectangle).Contains(onScreen), control.Name & " is cut off by " & parent.Name)
+                parent = parent.Parent
+            Loop
+        Next
     End Sub
 
     <Fact>
