@@ -25,10 +25,10 @@ static int is_down(const char *keys, int vkey)
     return 0;
 }
 
-/* Returns what Windows' sign-extended SHORT holds: the high bit while the key is down, the low
-   bit when it went down since the previous call for that key. Every call reads every key, so a
-   key that goes down while another is asked for is not missed. */
-int GetAsyncKeyState(long long vkey)
+/* Returns Windows' SHORT: the high bit while the key is down, the low bit when it went down
+   since the previous call for that key. Every call reads every key, so a key that goes down
+   while another is asked for is not missed. */
+short GetAsyncKeyState(int vkey)
 {
     char keys[32];
     int vk, result;
