@@ -34,7 +34,7 @@ Public Class StripTests
     ''' Here it is stopped, so that it takes no keys meant for the next strip.
     ''' </summary>
     Private Shared Sub StopHotkeyTimer(ByVal strip As ScreenDoc.frmScreenDock)
-        DirectCast(GetType(ScreenDoc.frmScreenDock).GetField("t", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip), Timer).Stop()
+        DirectCast(GetType(ScreenDoc.frmScreenDock).GetField("tmrHotKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(strip), Timer).Stop()
     End Sub
 
     Private Shared Function TrayIcon(ByVal strip As ScreenDoc.frmScreenDock) As NotifyIcon
