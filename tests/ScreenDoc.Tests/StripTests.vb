@@ -185,11 +185,32 @@ Public Class StripTests
         Assert.False(strip.chkHotKey.Checked)
     End Sub
 
+    ''' <summary>
+    ''' Also while short-lived processes start and end beside it, as on any desktop: one that ends
+    ''' between the sort's listing and its reading of the name is passed over.
+    ''' </summary>
     <Fact>
     Public Sub SortWithinTheTrialLeavesTheStripOpen()
         SaveSetting("ScreenDock", "settings", "x", DaysBack(30))
         Dim strip As ScreenDoc.frmScreenDock = ShowStrip()
         strip.btnScreenDockDock.PerformClick()
+        Assert.False(strip.IsDisposed)
+
+        Dim churning As Boolean = True
+        Dim churn As New Threading.Thread(Sub()
+                                              While churning
+                                                  Process.Start(New ProcessStartInfo("/bin/true") With {.UseShellExecute = False}).WaitForExit()
+                                              End While
+                                          End Sub)
+        churn.Start()
+        Try
+            For i As Integer = 1 To 200
+                strip.btnScreenDockDock.PerformClick()
+            Next
+        Finally
+            churning = False
+            churn.Join()
+        End Try
         Assert.False(strip.IsDisposed)
     End Sub
 
